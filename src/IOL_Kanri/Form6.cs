@@ -50,6 +50,99 @@ namespace IOL_Kanri
     //Windows フォーム デザイナで必要です。
     private System.ComponentModel.IContainer components;
 
+    [AccessedThroughProperty("CheckBox1")]
+    private System.Windows.Forms.CheckBox _CheckBox1;
+
+    [AccessedThroughProperty("Label3")]
+    private System.Windows.Forms.Label _Label3;
+
+    [AccessedThroughProperty("RadioButton1")]
+    private System.Windows.Forms.RadioButton _RadioButton1;
+
+    [AccessedThroughProperty("PrintDocument1")]
+    private System.Drawing.Printing.PrintDocument _PrintDocument1;
+
+    [AccessedThroughProperty("PrintPreviewDialog1")]
+    private System.Windows.Forms.PrintPreviewDialog _PrintPreviewDialog1;
+
+    [AccessedThroughProperty("PrintDialog1")]
+    private System.Windows.Forms.PrintDialog _PrintDialog1;
+
+    [AccessedThroughProperty("Label2")]
+    private System.Windows.Forms.Label _Label2;
+
+    [AccessedThroughProperty("PictureBox1")]
+    private System.Windows.Forms.PictureBox _PictureBox1;
+
+    [AccessedThroughProperty("Button1")]
+    private System.Windows.Forms.Button _Button1;
+
+    [AccessedThroughProperty("Label1")]
+    private System.Windows.Forms.Label _Label1;
+
+    [AccessedThroughProperty("DataGridView1")]
+    private System.Windows.Forms.DataGridView _DataGridView1;
+
+    [AccessedThroughProperty("RadioButton2")]
+    private System.Windows.Forms.RadioButton _RadioButton2;
+
+    [AccessedThroughProperty("ComboBox6")]
+    private System.Windows.Forms.ComboBox _ComboBox6;
+
+    [AccessedThroughProperty("Label4")]
+    private System.Windows.Forms.Label _Label4;
+
+    [AccessedThroughProperty("Button2")]
+    private System.Windows.Forms.Button _Button2;
+
+    [AccessedThroughProperty("Button3")]
+    private System.Windows.Forms.Button _Button3;
+
+    [AccessedThroughProperty("Label5")]
+    private System.Windows.Forms.Label _Label5;
+
+    [AccessedThroughProperty("Label6")]
+    private System.Windows.Forms.Label _Label6;
+
+    [AccessedThroughProperty("Label7")]
+    private System.Windows.Forms.Label _Label7;
+
+    [AccessedThroughProperty("Label8")]
+    private System.Windows.Forms.Label _Label8;
+
+    [AccessedThroughProperty("Label9")]
+    private System.Windows.Forms.Label _Label9;
+
+    [AccessedThroughProperty("Label10")]
+    private System.Windows.Forms.Label _Label10;
+
+    [AccessedThroughProperty("Label11")]
+    private System.Windows.Forms.Label _Label11;
+
+    [AccessedThroughProperty("Column1")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column1;
+
+    [AccessedThroughProperty("Column2")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column2;
+
+    [AccessedThroughProperty("Column3")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column3;
+
+    [AccessedThroughProperty("Column4")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column4;
+
+    [AccessedThroughProperty("Column5")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column5;
+
+    [AccessedThroughProperty("Column6")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column6;
+
+    [AccessedThroughProperty("Column7")]
+    private System.Windows.Forms.DataGridViewTextBoxColumn _Column7;
+
+    [AccessedThroughProperty("Label12")]
+    private System.Windows.Forms.Label _Label12;
+
     //メモ: 以下のプロシージャは、Windows フォーム デザイナで必要です。
     //Windows フォーム デザイナを使用して変更できます。  
     //コード エディタを使用して変更しないでください。
