@@ -1305,8 +1305,9 @@ namespace IOL_Kanri
     private void PrintDocument1_EndPrint(object sender, PrintEventArgs e)
     {
       // Runs after each print job. The preview dialog is disposed only after a direct print, and
-      // only when the page counter equals the page total.
-      if (intPageCnt1 == intPageCnt && e.PrintAction != PrintAction.PrintToPreview)
+      // only when the page counter equals the page total. The print controller tells a preview
+      // apart: Mono gives every job the PrintAction PrintToFile.
+      if (intPageCnt1 == intPageCnt && !PrintDocument1.PrintController.IsPreview)
       {
         if (this.PrintPreviewDialog1.IsDisposed == false)
         {

@@ -1466,11 +1466,12 @@ namespace IOL_Kanri
 
 		/// <summary>
 		/// After real printing the preview dialog is disposed. When the document was rendered for
-		/// preview, the dialog is kept for that preview.
+		/// preview, the dialog is kept for that preview. The print controller tells a preview apart:
+		/// Mono gives every job the PrintAction PrintToFile.
 		/// </summary>
 		private void PrintDocument1_EndPrint(object sender, PrintEventArgs e)
 		{
-			if (e.PrintAction != PrintAction.PrintToPreview && !PrintPreviewDialog1.IsDisposed)
+			if (!PrintDocument1.PrintController.IsPreview && !PrintPreviewDialog1.IsDisposed)
 			{
 				PrintPreviewDialog1.Dispose();
 			}

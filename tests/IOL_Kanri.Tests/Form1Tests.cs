@@ -1,13 +1,10 @@
 using System;
-using System.IO;
 using System.Linq;
-using System.Text;
 using System.Windows.Forms;
 using Xunit;
 
 namespace IOL_Kanri.Tests
 {
-    // Forms share My.MyProject.Forms.Form1 and the NAS setting, so the test classes run one at a time.
     [Collection("Forms")]
     public class Form1Tests
     {
@@ -22,47 +19,21 @@ namespace IOL_Kanri.Tests
             }).Concat(new[] { "99,AMO,ZCB00,S99,+20.0,,,,,2026/11/20,在庫" }).Reverse().ToArray();
             using (var nas = new TempNas(lines))
             {
-                Form1 form = My.MyProject.Forms.Form1;
-                form.Show();
-                try
-                {
-                    var dates = form.DataGridView1.Rows.Cast<DataGridViewRow>().Select(r => (string)r.Cells[8].Value).ToList();
-                    Assert.Equal(19, dates.Count);
-                    Assert.Equal("2026/11/09", dates[0]);
-                    Assert.Equal(dates.OrderByDescending(d => d, StringComparer.Ordinal).ToList(), dates);
-                    Assert.Equal("", form.DataGridView1[11, 18].Value); // a short line's missing fields stay ""
-                    Assert.Equal("ZCB00", form.DataGridView1[2, 0].Value); // the model breaks the tie, descending
+                Form1 form = nas.StartForm1();
+                var dates = form.DataGridView1.Rows.Cast<DataGridViewRow>().Select(r => (string)r.Cells[8].Value).ToList();
+                Assert.Equal(19, dates.Count);
+                Assert.Equal("2026/11/09", dates[0]);
+                Assert.Equal(dates.OrderByDescending(d => d, StringComparer.Ordinal).ToList(), dates);
+                Assert.Equal("", form.DataGridView1[11, 18].Value); // a short line's missing fields stay ""
+                Assert.Equal("ZCB00", form.DataGridView1[2, 0].Value); // the model breaks the tie, descending
 
-                    var used = form.DataGridView3.Rows.Cast<DataGridViewRow>().ToList();
-                    Assert.Equal(14, used.Count);
-                    Assert.Equal(new[] { "2026/11/09", "2026/11/08", "2026/11/07", "2026/11/06", "2026/11/05", "2026/11/04", "2026/11/03" },
-                        used.Select(r => (string)r.Cells[6].Value).Distinct().ToArray());
-                    Assert.Equal(new object[] { "19", "2009", "患者19", "L", "S19", "+22.5", "2026/11/09" },
-                        used[0].Cells.Cast<DataGridViewCell>().Select(c => c.Value).ToArray());
-                }
-                finally
-                {
-                    form.Close();
-                }
+                var used = form.DataGridView3.Rows.Cast<DataGridViewRow>().ToList();
+                Assert.Equal(14, used.Count);
+                Assert.Equal(new[] { "2026/11/09", "2026/11/08", "2026/11/07", "2026/11/06", "2026/11/05", "2026/11/04", "2026/11/03" },
+                    used.Select(r => (string)r.Cells[6].Value).Distinct().ToArray());
+                Assert.Equal(new object[] { "19", "2009", "患者19", "L", "S19", "+22.5", "2026/11/09" },
+                    used[0].Cells.Cast<DataGridViewCell>().Select(c => c.Value).ToArray());
             }
-        }
-    }
-
-    /// <summary>A NAS folder of the test's own, holding IOL.imd, that the NAS setting points at.</summary>
-    internal sealed class TempNas : IDisposable
-    {
-        internal readonly string Path = System.IO.Path.Combine(System.IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"));
-
-        internal TempNas(string[] register)
-        {
-            Directory.CreateDirectory(Path);
-            File.WriteAllText(Path + "/IOL.imd", string.Join("\r\n", register) + "\r\n", Encoding.GetEncoding("shift_jis"));
-            My.MySettingsProperty.Settings["NAS"] = Path;
-        }
-
-        public void Dispose()
-        {
-            Directory.Delete(Path, true);
         }
     }
 }
