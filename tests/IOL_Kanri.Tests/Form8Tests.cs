@@ -1,0 +1,68 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Text;
+using System.Windows.Forms;
+using Xunit;
+
+namespace IOL_Kanri.Tests
+{
+    [Collection("Forms")]
+    public class Form8Tests
+    {
+        // The invoice bills last month until the 25th and this month from the 26th.
+        private static readonly DateTime Billed = DateTime.Now.Day > 25 ? DateTime.Now : DateTime.Now.AddMonths(-1);
+
+        private static string Used(string model, string power, DateTime month, int day)
+        {
+            return string.Format("1,HOYA,{0},S1,{1},1234,患者,R,{2:yyyy/MM}/{3:00},2026/01/01,,2029/12/31", model, power, month, day);
+        }
+
+        private static string Master(string model, int price)
+        {
+            return "M," + model + string.Concat(Enumerable.Repeat(",", 16)) + "," + price + ",";
+        }
+
+        private static Form8 Open(TempNas nas, params string[] master)
+        {
+            File.WriteAllText(nas.Path + "/IOL.mst", string.Join("\r\n", master) + "\r\n\r\n", Encoding.GetEncoding("shift_jis"));
+            nas.StartForm1();
+            var form = new Form8();
+            form.Show();
+            return form;
+        }
+
+        private static object[][] Rows(Form8 form)
+        {
+            return form.DataGridView1.Rows.Cast<DataGridViewRow>().Select(r => r.Cells.Cast<DataGridViewCell>().Take(6).Select(c => c.Value).ToArray()).ToArray();
+        }
+
+        [Fact]
+        public void Load_MergesTheBilledMonth_AndPricesItFromTheMaster()
+        {
+            var register = new[]
+            {
+                Used("XY1", "+21.0", Billed, 5), Used("XY1", "+21.0", Billed, 5), Used("XY1", "+21.0", Billed, 5),
+                Used("XY1", "+22.0", Billed, 5), Used("ZCB00", "+21.0", Billed, 12), Used("NOPRICE", "+20.0", Billed, 20),
+                Used("XY1", "+21.0", Billed.AddMonths(-1), 10), Used("ZCB00", "+22.0", Billed.AddMonths(-1), 11),
+                Used("XY1", "+21.0", Billed.AddMonths(1), 1), "2,HOYA,XY1,S2,+23.0,,,,,2026/01/01,在庫,2030/01/01",
+            };
+            using (var nas = new TempNas(register))
+            {
+                Form8 form = Open(nas, Master("XY1", 20000), Master("ZCB00", 30000));
+                string m = Billed.Month + "/";
+                Assert.Equal(new[]
+                {
+                    new object[] { m + "05", "XY1", "+21.0 D", "20,000", 3, "60,000" },
+                    new object[] { m + "05", "XY1", "+22.0 D", "20,000", 1, "20,000" },
+                    new object[] { m + "12", "ZCB00", "+21.0 D", "30,000", 1, "30,000" },
+                    new object[] { m + "20", "NOPRICE", "+20.0 D", "20,600", 1, "20,600" },
+                }, Rows(form));
+                Assert.Equal("御請求金額： \\130,600-", form.Label4.Text);
+                Assert.Equal("前月請求額：\\50,000-", form.TextBox1.Text);
+                Assert.Equal("1 / 1", form.Label13.Text);
+                form.Close();
+            }
+        }
+    }
+}
