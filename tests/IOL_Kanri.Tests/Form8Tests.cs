@@ -1,4 +1,6 @@
 using System;
+using System.Drawing;
+using System.Drawing.Printing;
 using System.IO;
 using System.Linq;
 using System.Text;
@@ -61,6 +63,64 @@ namespace IOL_Kanri.Tests
                 Assert.Equal("御請求金額： \\130,600-", form.Label4.Text);
                 Assert.Equal("前月請求額：\\50,000-", form.TextBox1.Text);
                 Assert.Equal("1 / 1", form.Label13.Text);
+                form.Close();
+            }
+        }
+
+        [Fact]
+        public void Label4_RemovesEmptyRows_AndStopsAtAPartialRow()
+        {
+            using (var nas = new TempNas(new[] { Used("XY1", "+21.0", Billed, 5), Used("ZCB00", "+21.0", Billed, 6) }))
+            {
+                Form8 form = Open(nas, Master("XY1", 20000));
+                form.DataGridView1.Rows.Insert(1);
+                form.DataGridView1[3, 0].Value = "21,000"; // an edited price, already formatted
+                TempNas.Call(form, "Label4_Click", null, EventArgs.Empty);
+                Assert.Equal(2, form.DataGridView1.RowCount);
+                Assert.Equal("御請求金額： \\41,600-", form.Label4.Text);
+                Assert.True(form.Button1.Enabled);
+
+                form.DataGridView1.Rows.Add("1/07", "XY1");
+                TempNas.DismissingMessageBoxes(() => TempNas.Call(form, "Label4_Click", null, EventArgs.Empty));
+                Assert.Equal("データエラー", form.Label4.Text);
+                Assert.False(form.DataGridView1.ReadOnly);
+                form.Close();
+            }
+        }
+
+        [Fact]
+        public void PrintPage_Prints32RowsThen35_ThenTheCopy()
+        {
+            // Seventy rows of the billed month, no two alike: three pages.
+            var register = Enumerable.Range(0, 70).Select(i => Used("M" + i / 28, "+21.0", Billed, 1 + i % 28)).ToArray();
+            using (var nas = new TempNas(register))
+            using (var bitmap = new Bitmap(827, 1169))
+            using (Graphics graphics = Graphics.FromImage(bitmap))
+            {
+                Form8 form = Open(nas);
+                Assert.Equal("1 / 3", form.Label13.Text);
+                Assert.True(form.CheckBox1.Checked);
+                var bounds = new Rectangle(0, 0, 827, 1169);
+                Func<bool> printPage = () =>
+                {
+                    var e = new PrintPageEventArgs(graphics, bounds, bounds, new PageSettings());
+                    TempNas.Call(form, "PrintDocument1_PrintPage", form.PrintDocument1, e);
+                    return e.HasMorePages;
+                };
+                DataGridView grid = form.DataGridView1;
+                Assert.True(printPage());
+                Assert.Equal(1, grid[6, 31].Value);
+                Assert.Null(grid[6, 32].Value);
+                Assert.True(printPage());
+                Assert.Equal(1, grid[6, 66].Value);
+                Assert.Null(grid[6, 67].Value);
+                Assert.True(printPage()); // the last invoice page hands on to the copy
+                Assert.False(form.CheckBox1.Enabled);
+                int pages = 4;
+                while (printPage() && pages < 10)
+                    pages++;
+                Assert.Equal(6, pages); // three pages of the invoice, three of the copy
+                Assert.All(grid.Rows.Cast<DataGridViewRow>(), r => Assert.Equal(2, r.Cells[6].Value));
                 form.Close();
             }
         }

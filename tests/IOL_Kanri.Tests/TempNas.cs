@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using System.Text;
 using Xunit;
@@ -45,6 +46,21 @@ namespace IOL_Kanri.Tests
         internal static object Call(object form, string method, params object[] args)
         {
             return form.GetType().GetMethod(method, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, args);
+        }
+
+        // Runs the action while a timer closes every message box that it opens.
+        internal static void DismissingMessageBoxes(Action action)
+        {
+            using (var timer = new System.Windows.Forms.Timer { Interval = 200 })
+            {
+                timer.Tick += (s, e) =>
+                {
+                    foreach (var box in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().Where(f => f.GetType().Name.Contains("MessageBox")).ToList())
+                        box.Close();
+                };
+                timer.Start();
+                action();
+            }
         }
 
         internal static object Field(object form, string name)
