@@ -93,6 +93,11 @@ namespace IOL_Kanri
                 case 3:
                     new Form11().ShowDialog(this);
                     this.ComboBox3.SelectedIndex = 0;
+                    // After a restore, Application.Restart has started the program anew and closed
+                    // this window; under Mono its quit ends only the dialog's loop, so this process
+                    // is ended here.
+                    if (this.IsDisposed)
+                        Environment.Exit(0);
                     break;
             }
         }

@@ -105,11 +105,10 @@ namespace IOL_Kanri
 
         private void DataGridView1_CellClick(object sender, DataGridViewCellEventArgs e)
         {
-            int index = default;
-            if (this.DataGridView1.SelectedRows.Count == 1)
+            // The clicked row: under Mono, CellClick comes before the selection moves to it.
+            int index = e.RowIndex;
+            if (index >= 0)
             {
-                foreach (DataGridViewRow row in this.DataGridView1.SelectedRows)
-                    index = row.Index;
                 this.Label2.Text = "IOL.imd → IOL_Bak.imd へバックアップ";
                 this.Label3.Text = this.DataGridView1[1, index].Value + ".imd → IOL.imd へコピー";
             }
