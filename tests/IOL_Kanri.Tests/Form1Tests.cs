@@ -35,5 +35,34 @@ namespace IOL_Kanri.Tests
                     used[0].Cells.Cast<DataGridViewCell>().Select(c => c.Value).ToArray());
             }
         }
+
+        [Fact]
+        public void HeaderClicks_SortByUseDateOrColumn11_EachWayInTurn()
+        {
+            var lines = new[]
+            {
+                "1,HOYA,XY1,S1,+21.0,1001,患者1,R,2026/11/02,2026/10/01,,2030/01/01",
+                "2,HOYA,XY1,S2,+21.0,1002,患者2,R,2026/11/01,2026/10/01,,2031/01/01",
+                "3,HOYA,XY1,S3,+21.0,1003,患者3,R,2026/11/03,2026/10/01,,2029/01/01",
+            };
+            using (var nas = new TempNas(lines))
+            {
+                Form1 form = nas.StartForm1();
+                Func<int, string> click = column =>
+                {
+                    var e = new DataGridViewCellMouseEventArgs(column, -1, 0, 0, new MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0));
+                    TempNas.Call(form, "DataGridView1_ColumnHeaderMouseClick", form.DataGridView1, e);
+                    return string.Concat(form.DataGridView1.Rows.Cast<DataGridViewRow>().Select(r => r.Cells[0].Value));
+                };
+                Assert.Equal("213", click(8)); // the load sorted descending, so the first click ascends
+                Assert.Equal(SortOrder.Ascending, form.DataGridView1.Columns[8].HeaderCell.SortGlyphDirection);
+                Assert.Equal("312", click(8));
+                Assert.Equal("312", click(3)); // other headers do not sort
+                Assert.Equal("312", click(11));
+                Assert.Equal(SortOrder.None, form.DataGridView1.Columns[8].HeaderCell.SortGlyphDirection);
+                Assert.Equal(SortOrder.Ascending, form.DataGridView1.Columns[11].HeaderCell.SortGlyphDirection);
+                Assert.Equal("213", click(11));
+            }
+        }
     }
 }
