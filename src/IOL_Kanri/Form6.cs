@@ -1370,6 +1370,7 @@ namespace IOL_Kanri
       }
       // intPrint already counts the start row, so the count reaches 8 on the eighth visible row
       // from intStart. Example: visible rows 0..19 on page 1 give intStart 0 and intEnd 7.
+      intEnd = intStart;
       int withA1_1 = intStart + 1;
       int withA1_2 = DataGridView1.RowCount - 1;
       for (int i = withA1_1; i <= withA1_2; i++)
@@ -1379,7 +1380,7 @@ namespace IOL_Kanri
           intPrint = intPrint + 1;
           // Closes a page when the running visible count reaches a multiple of 8, so each page
           // holds at most eight rows. If no boundary is hit, intEnd stays at the last visible row
-          // seen, which ends the final short page.
+          // seen, or at intStart when no visible row follows it, which ends the final short page.
           if (intPrint / 8 > 0 && intPrint % 8 == 0)
           {
             intEnd = i;

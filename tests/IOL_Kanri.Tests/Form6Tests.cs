@@ -110,5 +110,25 @@ namespace IOL_Kanri.Tests
                 form.Close();
             }
         }
+
+        [Fact]
+        public void PrintPage_DrawsTheSingleIolOfALaterDay()
+        {
+            string[] register = { "1,HOYA,XY1,S1,+21.0,1001,患者1,R,2026/12/14,2026/10/01,,2029/12/31", "2,HOYA,XY1,S2,+21.0,1002,患者2,L,2026/12/10,2026/10/01,,2029/12/31" };
+            using (var nas = new TempNas(register))
+            using (var bitmap = new Bitmap(1169, 827))
+            using (Graphics graphics = Graphics.FromImage(bitmap))
+            {
+                Form6 form = Open(nas);
+                TempNas.Call(form, "Button3_Click", null, EventArgs.Empty);
+                Assert.Equal(new[] { 1 }, VisibleRows(form));
+                graphics.Clear(Color.White);
+                var bounds = new Rectangle(0, 0, 1169, 827);
+                TempNas.Call(form, "PrintDocument1_PrintPage", form.PrintDocument1, new PrintPageEventArgs(graphics, bounds, bounds, new PageSettings()));
+                // A drawn row closes its band with the frame's bottom at y 180; with no row the frame ends at 95.
+                Assert.NotEqual(Color.White.ToArgb(), bitmap.GetPixel(500, 180).ToArgb());
+                form.Close();
+            }
+        }
     }
 }
