@@ -1275,8 +1275,8 @@ namespace IOL_Kanri
 
             var pd = new PrintDocument();
             ComboBox6.Text = pd.PrinterSettings.PrinterName;
-            // Items.Count is never negative, so this branch never runs.
-            if (ComboBox6.Items.Count == -1)
+            // With no printers installed, printing is disabled.
+            if (ComboBox6.Items.Count == 0)
             {
                 ComboBox6.Enabled = false;
                 Button1.Enabled = false;
@@ -1290,8 +1290,8 @@ namespace IOL_Kanri
                 if (Operators.CompareString(ff.Name, "CODE39", false) == 0)
                 {
                     Label4.Visible = false;
-                    Button1.Enabled = true;
                     CheckBox1.Enabled = true;
+                    ComboBox6_TextChanged(ComboBox6, EventArgs.Empty);
                     RadioButton2.Enabled = true;
                     return;
                 }
@@ -1324,7 +1324,8 @@ namespace IOL_Kanri
       var pn2 = new Pen(Color.Black, 2.0f);
       e.Graphics.DrawString(Label1.Text, new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 410, 15);
       e.Graphics.DrawLine(pn, 400, 50, 675, 50);
-      e.Graphics.DrawImage(Resources.solnofen, 920, 15, 35, 35);   //ロゴマーク
+      if (PictureBox1.Image != null)
+        e.Graphics.DrawImage(PictureBox1.Image, 920, 15, 35, 35);   //ロゴマーク
       var regex = new System.Text.RegularExpressions.Regex("^[a-zA-Z0-9 ]+$");
       if (!regex.IsMatch(Label2.Text))
         e.Graphics.DrawString(Label2.Text, new Font("ＭＳ Ｐ明朝", 14.0f, FontStyle.Italic), Brushes.Black, 960, 20);
@@ -1713,12 +1714,13 @@ namespace IOL_Kanri
     private void ComboBox6_TextChanged(object sender, EventArgs e)
     {
       // Printing is disabled for printer names that contain "リダイレクト" anywhere after the first
-      // character. A match at index 0 returns 0 and is not caught.
+      // character. A match at index 0 returns 0 and is not caught. Otherwise it needs a printer,
+      // the CODE39 font (CheckBox1 is enabled once Form6_Load finds it) and a row.
       if (ComboBox6.Text.IndexOf("リダイレクト") > 0)
         Button1.Enabled = false;
       else
       {
-        Button1.Enabled = true;
+        Button1.Enabled = ComboBox6.Enabled && CheckBox1.Enabled && DataGridView1.RowCount > 0;
       }
     }
   }

@@ -58,6 +58,20 @@ namespace IOL_Kanri.Tests
         }
 
         [Fact]
+        public void Load_WithNoIolUsed_LeavesPrintingOff()
+        {
+            using (var nas = new TempNas(new[] { "1,HOYA,XY1,S1,+21.0,,,,,2026/10/01,在庫,2029/12/31" }))
+            {
+                Form6 form = Open(nas);
+                Assert.Equal(0, form.DataGridView1.RowCount);
+                // A printer chosen: Windows raises TextChanged, Mono's DropDownList does not.
+                TempNas.Call(form, "ComboBox6_TextChanged", form.ComboBox6, EventArgs.Empty);
+                Assert.False(form.Button1.Enabled);
+                form.Close();
+            }
+        }
+
+        [Fact]
         public void NextAndPrevious_MoveADayAtATime()
         {
             using (var nas = new TempNas(Register))
