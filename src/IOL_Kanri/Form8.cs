@@ -1073,7 +1073,8 @@ namespace IOL_Kanri
 					FileInfo fileInfo2 = new FileInfo(FILE_PATH6);
 					// The local master is refreshed from the NAS copy when the NAS copy is longer,
 					// or when there is no local copy. The NAS copy is restored from the local copy
-					// only when it is missing and the local copy is over 99 bytes.
+					// only when it is missing and the local copy is over 99 bytes. The NAS copy is
+					// read, or the local copy while the NAS has none.
 					if (Mode2 == 1 && Operators.CompareString(Environment.GetFolderPath(Environment.SpecialFolder.Personal), My.MySettingsProperty.Settings.NAS, false) != 0 && File.Exists(FILE_PATH6) && fileInfo2.Length > 0L && (!File.Exists(FILE_PATH5) || fileInfo2.Length > fileInfo.Length))
 					{
 						File.Copy(FILE_PATH6, FILE_PATH5, true);
@@ -1082,7 +1083,7 @@ namespace IOL_Kanri
 					{
 						File.Copy(FILE_PATH5, FILE_PATH6, true);
 					}
-					StreamReader streamReader = new StreamReader(FILE_PATH6, Encoding.GetEncoding("shift_jis"));
+					StreamReader streamReader = new StreamReader(File.Exists(FILE_PATH6) ? FILE_PATH6 : FILE_PATH5, Encoding.GetEncoding("shift_jis"));
 					int num = 0;
 					// Reading stops at the first empty line or at end of file, because ReadLine
 					// returns null and the comparison treats null as empty. Field 1 is the product
@@ -1090,11 +1091,11 @@ namespace IOL_Kanri
 					for (text = streamReader.ReadLine(); Operators.CompareString(text, "", false) != 0; text = streamReader.ReadLine())
 					{
 						string[] array = text.Split(',');
-						productList.Add(array[1]);
-						// When field 18 is missing, priceList falls out of step with productList,
-						// so priceList[k] would belong to a different product.
+						// A product whose field 18 is empty is left out, so priceList stays in step
+						// with productList and its rows keep the default price.
 						if (Operators.CompareString(array[18], null, false) != 0)
 						{
+							productList.Add(array[1]);
 							priceList.Add(Conversions.ToInteger(array[18]));
 						}
 						num++;
@@ -1260,8 +1261,8 @@ namespace IOL_Kanri
 				}
 				if (TotalPrint > FirstPage)
 				{
-					// For example, 70 rows give 2 + (70 − 32) / 35 = 3 pages.
-					intPageCnt = 2 + (TotalPrint - FirstPage) / SecondPage;
+					// For example, 70 rows give 2 + (70 − 32 − 1) / 35 = 3 pages, and 67 rows 2.
+					intPageCnt = 2 + (TotalPrint - FirstPage - 1) / SecondPage;
 				}
 				else
 				{
@@ -1647,6 +1648,13 @@ namespace IOL_Kanri
 				}
 				else
 				{
+					// The job is over: the next one, from the preview too, starts again with the
+					// invoice pass and no row marked.
+					CheckBox1.Enabled = true;
+					for (int num10 = 0; num10 <= DataGridView1.RowCount - 1; num10++)
+					{
+						DataGridView1[6, num10].Value = null;
+					}
 					intPageCnt1 = 1;
 					intEnd = 0;
 					e.HasMorePages = false;
@@ -1818,6 +1826,9 @@ namespace IOL_Kanri
 				Label4.ForeColor = Color.Empty;
 				Label4.BackColor = Color.Empty;
 				Button1.Enabled = true;
+				// The page count follows the rows that an insert or a delete has left.
+				intPageCnt = DataGridView1.RowCount > FirstPage ? 2 + (DataGridView1.RowCount - FirstPage - 1) / SecondPage : 1;
+				Label13.Text = Conversions.ToString(intPageCnt1) + " / " + Conversions.ToString(intPageCnt);
 			}
 		}
 	}

@@ -20,7 +20,7 @@ namespace IOL_Kanri.Tests
             return string.Format("1,HOYA,{0},S1,{1},1234,患者,R,{2:yyyy/MM}/{3:00},2026/01/01,,2029/12/31", model, power, month, day);
         }
 
-        private static string Master(string model, int price)
+        private static string Master(string model, object price)
         {
             return "M," + model + string.Concat(Enumerable.Repeat(",", 16)) + "," + price + ",";
         }
@@ -63,6 +63,23 @@ namespace IOL_Kanri.Tests
                 Assert.Equal("御請求金額： \\130,600-", form.Label4.Text);
                 Assert.Equal("前月請求額：\\50,000-", form.TextBox1.Text);
                 Assert.Equal("1 / 1", form.Label13.Text);
+                form.Close();
+            }
+        }
+
+        [Fact]
+        public void Load_ReadsTheLocalMaster_WhenTheNasHasNone_AndSkipsAPricelessLine()
+        {
+            string local = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "/IOL.mst";
+            using (var nas = new TempNas(new[] { Used("XY1", "+21.0", Billed, 5), Used("ZCB00", "+21.0", Billed, 6) }))
+            {
+                // A local master under 100 bytes is not copied to the NAS.
+                File.WriteAllText(local, Master("XY1", "") + "\r\n" + Master("ZCB00", 30000) + "\r\n\r\n", Encoding.GetEncoding("shift_jis"));
+                nas.StartForm1();
+                var form = new Form8();
+                form.Show();
+                File.Delete(local);
+                Assert.Equal(new[] { "20,600", "30,000" }, Rows(form).Select(r => r[3]));
                 form.Close();
             }
         }
@@ -120,7 +137,15 @@ namespace IOL_Kanri.Tests
                 while (printPage() && pages < 10)
                     pages++;
                 Assert.Equal(6, pages); // three pages of the invoice, three of the copy
-                Assert.All(grid.Rows.Cast<DataGridViewRow>(), r => Assert.Equal(2, r.Cells[6].Value));
+
+                // Rows deleted down to 32 and recalculated: the next job is one invoice page, then its copy.
+                for (int i = 69; i >= 32; i--)
+                    grid.Rows.RemoveAt(i);
+                TempNas.Call(form, "Label4_Click", null, EventArgs.Empty);
+                Assert.Equal("1 / 1", form.Label13.Text);
+                Assert.True(printPage());
+                Assert.Equal(1, grid[6, 0].Value); // drawn on the invoice
+                Assert.False(printPage()); // the copy
                 form.Close();
             }
         }
