@@ -37,7 +37,7 @@ namespace IOL_Kanri
                 // listed. This keeps IOL.imd and IOL_Bak.imd out of the list.
                 if (Path.GetFileName(file).Length == 14 && Path.GetFileName(file).Substring(10) == ".imd")
                     this.DataGridView1.Rows.Add(null, Path.GetFileName(file).Substring(0, 10),
-                              FileSystem.FileLen(file), Information.UBound(My.MyProject.Computer.FileSystem.OpenTextFileReader(file).ReadToEnd().Split('\r'), 1));
+                              FileSystem.FileLen(file), Information.UBound(My.MyProject.Computer.FileSystem.ReadAllText(file).Split('\r'), 1));
             }
 
             // The second sort, by size, decides the final order, and that order sets the row
