@@ -23,7 +23,7 @@ namespace IOL_Kanri
         {
             Closing += new System.ComponentModel.CancelEventHandler(Form6_Close);
             Load += new System.EventHandler(this.Form6_Load);
-            this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.Form1_FormClosing);
+            this.FormClosing += new System.Windows.Forms.FormClosingEventHandler(this.Form6_FormClosing);
             this.Shown += new System.EventHandler(this.MyForm_Shown);
             intPageCnt = 0;
             intPageCnt1 = 1;
@@ -1128,7 +1128,7 @@ namespace IOL_Kanri
     private void Form6_Load(object sender, System.EventArgs e)
         {
             Type type;
-            PropertyInfo propEsqInfo;
+            PropertyInfo propInfo;
             int n;
             int m;
             Button1.Text = "印刷";
@@ -1138,11 +1138,8 @@ namespace IOL_Kanri
             Label2.Text = "";
             Label3.Text = "";
             Label4.Text = "フォント CODE39 がインストールされていませんのでバーコード印刷が出来ません";
-            {
-                var loopTo = 12;
-                for (int i = 5; i <= loopTo; i++)
-                    ((Label)Controls["Label" + Conversions.ToString(i)]).Text = "";
-            }
+            for (int i = 5; i <= 12; i++)
+                ((Label)Controls["Label" + Conversions.ToString(i)]).Text = "";
 
             RadioButton1.Text = "QP";
             RadioButton2.Text = "PV";
@@ -1190,8 +1187,8 @@ namespace IOL_Kanri
             type = typeof(DataGridView);
             // DoubleBuffered is protected on DataGridView, so it is set through reflection to cut
             // flicker on the tall rows.
-            propEsqInfo = type.GetProperty("DoubleBuffered", BindingFlags.Instance | BindingFlags.NonPublic);
-            propEsqInfo.SetValue(DataGridView1, true, null);
+            propInfo = type.GetProperty("DoubleBuffered", BindingFlags.Instance | BindingFlags.NonPublic);
+            propInfo.SetValue(DataGridView1, true, null);
             n = 0;
             m = 1;
             int h;
@@ -1200,8 +1197,7 @@ namespace IOL_Kanri
             // moves to the next label in Label5 to Label11 and restarts the order number m at 1.
             // More than seven distinct dates would look up "Label12", which holds the page
             // display.
-            int loopTo1 = MyProject.Forms.Form1.DataGridView3.RowCount - 1;
-            for (int i = 0; i <= loopTo1; i++)
+            for (int i = 0; i < MyProject.Forms.Form1.DataGridView3.RowCount; i++)
             {
                 if ((Operators.CompareString(Label1.Text, "", false)) == 0)
                     Label1.Text = (string)Operators.ConcatenateObject(Operators.ConcatenateObject("IOL使用記録(", MyProject.Forms.Form1.DataGridView3.Rows[0].Cells[6].Value), ")");
@@ -1217,14 +1213,14 @@ namespace IOL_Kanri
 
                 DataGridView1.Rows.Add();
                 DataGridView1.Rows[n].Cells[0].Value = m;
-                DataGridView1.Rows[n].Cells[1].Value = RuntimeHelpers.GetObjectValue(MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[2].Value);
-                DataGridView1.Rows[n].Cells[2].Value = RuntimeHelpers.GetObjectValue(MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[5].Value);
-                DataGridView1.Rows[n].Cells[3].Value = RuntimeHelpers.GetObjectValue(MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[4].Value);
+                DataGridView1.Rows[n].Cells[1].Value = MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[2].Value;
+                DataGridView1.Rows[n].Cells[2].Value = MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[5].Value;
+                DataGridView1.Rows[n].Cells[3].Value = MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[4].Value;
                 // The ID is zero-padded to 8 digits and wrapped in '*'. Text drawn in the CODE39
                 // font is expected to start and end with '*'. Example: 1234 becomes "*00001234*".
                 DataGridView1.Rows[n].Cells[4].Value = "*" + MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[1].Value.ToString().PadLeft(8, '0') + "*";
                 DataGridView1.Rows[n].Cells[5].Value = Operators.ConcatenateObject(Operators.ConcatenateObject("*", MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[3].Value), "*");
-                DataGridView1.Rows[n].Cells[6].Value = RuntimeHelpers.GetObjectValue(MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[6].Value);
+                DataGridView1.Rows[n].Cells[6].Value = MyProject.Forms.Form1.DataGridView3.Rows[i].Cells[6].Value;
                 // The row is counted first and un-counted below if it is hidden, so intPageCnt
                 // ends up counting only the rows of the first day.
                 intPageCnt = intPageCnt + 1;
@@ -1266,12 +1262,8 @@ namespace IOL_Kanri
             // Setting this to true fires CheckBox1_CheckedChanged, which strips the '*' marks
             // added above and shows the values as plain text.
             CheckBox1.Checked = true;
-            string item;
-            foreach (var item_loopVariable in PrinterSettings.InstalledPrinters)
-            {
-                item = Conversions.ToString(item_loopVariable);
+            foreach (string item in PrinterSettings.InstalledPrinters)
                 ComboBox6.Items.Add(item);
-            }
 
             var pd = new PrintDocument();
             ComboBox6.Text = pd.PrinterSettings.PrinterName;
@@ -1297,7 +1289,7 @@ namespace IOL_Kanri
                 }
             }
         }
-    private void Form1_FormClosing(object sender, FormClosingEventArgs e)
+    private void Form6_FormClosing(object sender, FormClosingEventArgs e)
     {
       MyProject.Forms.Form1.TopMost = true;
     }
@@ -1349,9 +1341,7 @@ namespace IOL_Kanri
       // starts just after it. On page 1 the first visible row becomes intStart at once. On later
       // pages intPrint restarts at 0, so the first visible row found makes intPrint 1, and 1 % 8
       // == 1 also picks it.
-      int j = intEnd;
-      int withA0_1 = DataGridView1.RowCount - 1;
-      for (int i = j; i <= withA0_1; i++)
+      for (int i = intEnd; i < DataGridView1.RowCount; i++)
       {
         if (DataGridView1.Rows[i].Visible)
         {
@@ -1372,9 +1362,7 @@ namespace IOL_Kanri
       // intPrint already counts the start row, so the count reaches 8 on the eighth visible row
       // from intStart. Example: visible rows 0..19 on page 1 give intStart 0 and intEnd 7.
       intEnd = intStart;
-      int withA1_1 = intStart + 1;
-      int withA1_2 = DataGridView1.RowCount - 1;
-      for (int i = withA1_1; i <= withA1_2; i++)
+      for (int i = intStart + 1; i < DataGridView1.RowCount; i++)
       {
         if (DataGridView1.Rows[i].Visible)
         {
@@ -1395,25 +1383,23 @@ namespace IOL_Kanri
       // n counts only the rows drawn on this page. It sets each row's 85-unit band below the
       // header line at y 95, so row n's text sits at 120 + 85n.
       int n = 0;
-      int j1 = intStart;
-      int withA2_1 = intEnd;
-      for (int i = j1; i <= withA2_1; i++)
+      for (int i = intStart; i <= intEnd; i++)
       {
         if (DataGridView1.Rows[i].Visible)
         {
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[0].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 35, (int)(n * 85f + 120.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[1].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 85, (int)(n * 85f + 120.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[2].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 315, (int)(n * 85f + 120.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[3].Value), new Font("Times New Roman", 12.0f), Brushes.Gainsboro, 470, (int)(n * 85f + 127.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[4].Value), new Font("CODE39", 18.0f), Brushes.Black, 692, (int)(n * 85f + 125.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[4].Value).Trim('*'), new Font("ＭＳ Ｐゴシック", 8.0f), Brushes.Black, 762, (int)(n * 85f + 152.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value), new Font("CODE39", 18.0f), Brushes.Black, 1005, (int)(n * 85f + 125.0));
-          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value).Trim('*'), new Font("ＭＳ Ｐゴシック", 8.0f), Brushes.Black, 1030, (int)(n * 85f + 152.0));
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[0].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 35, n * 85 + 120);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[1].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 85, n * 85 + 120);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[2].Value), new Font("ＭＳ Ｐゴシック", 22.0f), Brushes.Black, 315, n * 85 + 120);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[3].Value), new Font("Times New Roman", 12.0f), Brushes.Gainsboro, 470, n * 85 + 127);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[4].Value), new Font("CODE39", 18.0f), Brushes.Black, 692, n * 85 + 125);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[4].Value).Trim('*'), new Font("ＭＳ Ｐゴシック", 8.0f), Brushes.Black, 762, n * 85 + 152);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value), new Font("CODE39", 18.0f), Brushes.Black, 1005, n * 85 + 125);
+          e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value).Trim('*'), new Font("ＭＳ Ｐゴシック", 8.0f), Brushes.Black, 1030, n * 85 + 152);
           n = n + 1;
           // After the increment, n is the number of rows drawn so far, so this rule closes the
           // band just filled. Example: after the third row, n = 3 and the line is at y 95 + 255 =
           // 350.
-          checked { e.Graphics.DrawLine(pn1, 20, 95 + n * 85, 1120, 95 + n * 85); }
+          e.Graphics.DrawLine(pn1, 20, 95 + n * 85, 1120, 95 + n * 85);
           // Each column divider runs from the frame top (65) to the bottom of the current band.
           // They are redrawn longer as every row is added, so the last set drawn spans the whole
           // table.
@@ -1460,8 +1446,7 @@ namespace IOL_Kanri
 
       // 印刷枚数をカウント
       TotalPrint = 0;
-      int withA0_1 = DataGridView1.RowCount - 1;
-      for (int i = 0; i <= withA0_1; i++)
+      for (int i = 0; i < DataGridView1.RowCount; i++)
       {
         if (DataGridView1.Rows[i].Visible)
         {
@@ -1485,11 +1470,9 @@ namespace IOL_Kanri
         {
           PrintDocument1.Print();
         }
-        catch (Exception ex)
+        catch (Exception)
         {
-          ProjectData.SetProjectError(ex);
           Interaction.MsgBox("印刷がキャンセルされるなど、予期せぬ印刷エラーが発生しました", MsgBoxStyle.Exclamation | MsgBoxStyle.OkOnly, "印刷エラー");
-          ProjectData.ClearProjectError();
           return;
         }
       }
@@ -1499,12 +1482,10 @@ namespace IOL_Kanri
         {
           PrintPreviewDialog1.ShowDialog();
         }
-        catch (Exception ex)
+        catch (Exception)
         {
-          ProjectData.SetProjectError(ex);
           Interaction.MsgBox("印刷がキャンセルされるなど、予期せぬ印刷エラーが発生しました", MsgBoxStyle.Exclamation | MsgBoxStyle.OkOnly, "印刷エラー");
           PrintPreviewDialog1.Dispose();
-          ProjectData.ClearProjectError();
           return;
         }
       }
@@ -1527,19 +1508,17 @@ namespace IOL_Kanri
     {
       if (CheckBox1.Checked)
       {
-        int withA0_1 = DataGridView1.RowCount - 1;
-        for (int i = 0; i <= withA0_1; i++)
+        for (int i = 0; i < DataGridView1.RowCount; i++)
         {
-          DataGridView1[4, i].Value = RuntimeHelpers.GetObjectValue(Conversions.ToString(DataGridView1[4, i].Value).Trim('*'));
-          DataGridView1[5, i].Value = RuntimeHelpers.GetObjectValue(Conversions.ToString(DataGridView1[5, i].Value).Trim('*'));
+          DataGridView1[4, i].Value = Conversions.ToString(DataGridView1[4, i].Value).Trim('*');
+          DataGridView1[5, i].Value = Conversions.ToString(DataGridView1[5, i].Value).Trim('*');
           DataGridView1[4, i].Style.Font = new Font("MS UI Gothic", 22.0f);
           DataGridView1[5, i].Style.Font = new Font("MS UI Gothic", 22.0f);
         }
       }
       else
       {
-        int withA1_1 = DataGridView1.RowCount - 1;
-        for (int i = 0; i <= withA1_1; i++)
+        for (int i = 0; i < DataGridView1.RowCount; i++)
         {
           DataGridView1[4, i].Value = Operators.ConcatenateObject(Operators.ConcatenateObject("*", DataGridView1[4, i].Value), "*");
           DataGridView1[5, i].Value = Operators.ConcatenateObject(Operators.ConcatenateObject("*", DataGridView1[5, i].Value), "*");
@@ -1567,38 +1546,32 @@ namespace IOL_Kanri
     /// </summary>
     private void Button2_Click(object sender, EventArgs e)
     {
-      string sBottun = "";
+      string sDate = "";
       int i;
+      for (i = 5; i <= 11; i++)
       {
-        var loopTo = 11;
-        for (i = 5; i <= loopTo; i++)
+        // The button is disabled once neither Label5 nor Label6 has the Control background
+        // color. Its state is worked out from the labels before they change.
+        if (i > 6 && Label5.BackColor == System.Drawing.Color.FromKnownColor(KnownColor.Control) && Label6.BackColor == System.Drawing.Color.FromKnownColor(KnownColor.Control))
         {
-          // The button is disabled once neither Label5 nor Label6 has the Control background
-          // color. Its state is worked out from the labels before they change.
-          if (i > 6 && Label5.BackColor == System.Drawing.Color.FromKnownColor(KnownColor.Control) && Label6.BackColor == System.Drawing.Color.FromKnownColor(KnownColor.Control))
-          {
-            Button2.Enabled = true;
-            break;
-          }
-          else
-          {
-            Button2.Enabled = false;
-          }
+          Button2.Enabled = true;
+          break;
+        }
+        else
+        {
+          Button2.Enabled = false;
         }
       }
 
+      for (i = 5; i <= 11; i++)
       {
-        var loopTo1 = 11;
-        for (i = 5; i <= loopTo1; i++)
+        if (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && i > 5)
         {
-          if (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && i > 5)
-          {
-            ((Label)Controls["Label" + Conversions.ToString(i)]).BackColor = System.Drawing.Color.FromKnownColor(KnownColor.Control);
-            ((Label)Controls["Label" + Conversions.ToString(i - 1)]).BackColor = System.Drawing.Color.Azure;
-            sBottun = ((Label)Controls["Label" + Conversions.ToString(i - 1)]).Text;
-            Label1.Text = "IOL使用記録(" + sBottun + ")";
-            break;
-          }
+          ((Label)Controls["Label" + Conversions.ToString(i)]).BackColor = System.Drawing.Color.FromKnownColor(KnownColor.Control);
+          ((Label)Controls["Label" + Conversions.ToString(i - 1)]).BackColor = System.Drawing.Color.Azure;
+          sDate = ((Label)Controls["Label" + Conversions.ToString(i - 1)]).Text;
+          Label1.Text = "IOL使用記録(" + sDate + ")";
+          break;
         }
       }
 
@@ -1608,10 +1581,9 @@ namespace IOL_Kanri
       TotalPrint = 0;
       // This recounts the chosen date's rows to set the page total. Printing uses these hidden
       // flags to pick its rows.
-      int withA0_1 = DataGridView1.RowCount - 1;
-      for (int i1 = 0; i1 <= withA0_1; i1++)
+      for (int i1 = 0; i1 < DataGridView1.RowCount; i1++)
       {
-        if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i1].Cells[6].Value, sBottun, false))
+        if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i1].Cells[6].Value, sDate, false))
         {
           DataGridView1.Rows[i1].Visible = true;
           intPageCnt = intPageCnt + 1;
@@ -1643,38 +1615,32 @@ namespace IOL_Kanri
     /// </summary>
     private void Button3_Click(object sender, EventArgs e)
     {
-      string sBottun = "";
+      string sDate = "";
       int i;
+      for (i = 5; i <= 11; i++)
       {
-        var loopTo = 11;
-        for (i = 5; i <= loopTo; i++)
+        // Next stays enabled only if a date exists two labels ahead of the current one, since
+        // after this move the new current date is one ahead.
+        if (i < 10 && (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && (Operators.CompareString(((Label)Controls["Label" + Conversions.ToString(i + 2)]).Text, "", false) != 0)))
         {
-          // Next stays enabled only if a date exists two labels ahead of the current one, since
-          // after this move the new current date is one ahead.
-          if (i < 10 && (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && (Operators.CompareString(((Label)Controls["Label" + Conversions.ToString(i + 2)]).Text, "", false) != 0)))
-          {
-            Button3.Enabled = true;
-            break;
-          }
-          else
-          {
-            Button3.Enabled = false;
-          }
+          Button3.Enabled = true;
+          break;
+        }
+        else
+        {
+          Button3.Enabled = false;
         }
       }
 
+      for (i = 5; i <= 11; i++)
       {
-        var loopTo1 = 11;
-        for (i = 5; i <= loopTo1; i++)
+        if (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && i < 11 && (Operators.CompareString(((Label)Controls["Label" + Conversions.ToString(i)]).Text, "", false) != 0))
         {
-          if (((Label)Controls["Label" + Conversions.ToString(i)]).BackColor == System.Drawing.Color.Azure && i < 11 && (Operators.CompareString(((Label)Controls["Label" + Conversions.ToString(i)]).Text, "", false) != 0))
-          {
-            ((Label)Controls["Label" + Conversions.ToString(i)]).BackColor = System.Drawing.Color.FromKnownColor(KnownColor.Control);
-            ((Label)Controls["Label" + Conversions.ToString(i + 1)]).BackColor = System.Drawing.Color.Azure;
-            sBottun = ((Label)Controls["Label" + Conversions.ToString(i + 1)]).Text;
-            Label1.Text = "IOL使用記録(" + sBottun + ")";
-            break;
-          }
+          ((Label)Controls["Label" + Conversions.ToString(i)]).BackColor = System.Drawing.Color.FromKnownColor(KnownColor.Control);
+          ((Label)Controls["Label" + Conversions.ToString(i + 1)]).BackColor = System.Drawing.Color.Azure;
+          sDate = ((Label)Controls["Label" + Conversions.ToString(i + 1)]).Text;
+          Label1.Text = "IOL使用記録(" + sDate + ")";
+          break;
         }
       }
 
@@ -1682,10 +1648,9 @@ namespace IOL_Kanri
       intPageCnt = 0;
       intPageCnt1 = 1;
       TotalPrint = 0;
-      int withA0_1 = DataGridView1.RowCount - 1;
-      for (int i1 = 0; i1 <= withA0_1; i1++)
+      for (int i1 = 0; i1 < DataGridView1.RowCount; i1++)
       {
-        if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i1].Cells[6].Value, sBottun, false))
+        if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i1].Cells[6].Value, sDate, false))
         {
           DataGridView1.Rows[i1].Visible = true;
           intPageCnt = intPageCnt + 1;
