@@ -685,11 +685,11 @@ namespace IOL_Kanri
 
 		public Form8()
 		{
-			Closing += Form4_Closing;
-			Load += Form4_Load;
+			Closing += Form8_Closing;
+			Load += Form8_Load;
 			Shown += MyForm_Shown;
 			L_Max = 98;
-			IOL_Array = new string[L_Max - 1 + 1];
+			IOL_Array = new string[L_Max];
 			FILE_PATH1 = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\\IOL.sac";
 			FILE_PATH2 = "IOL.sac";
 			FILE_PATH5 = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\\IOL.mst";
@@ -1005,7 +1005,7 @@ namespace IOL_Kanri
 			PerformLayout();
 		}
 
-		private void Form4_Closing(object sender, EventArgs e)
+		private void Form8_Closing(object sender, EventArgs e)
 		{
 			My.MyProject.Forms.Form1.ComboBox3.SelectedIndex = 0;
 		}
@@ -1016,7 +1016,7 @@ namespace IOL_Kanri
 		/// shared stock file. It then totals the rows, works out the page count and fills the
 		/// printer list.
 		/// </summary>
-		private void Form4_Load(object sender, EventArgs e)
+		private void Form8_Load(object sender, EventArgs e)
 		{
 			Text = "IOL請求書印刷";
 			checked
@@ -1084,7 +1084,6 @@ namespace IOL_Kanri
 						File.Copy(FILE_PATH5, FILE_PATH6, true);
 					}
 					StreamReader streamReader = new StreamReader(File.Exists(FILE_PATH6) ? FILE_PATH6 : FILE_PATH5, Encoding.GetEncoding("shift_jis"));
-					int num = 0;
 					// Reading stops at the first empty line or at end of file, because ReadLine
 					// returns null and the comparison treats null as empty. Field 1 is the product
 					// and field 18 is the price. A line with fewer than 19 fields throws.
@@ -1098,19 +1097,15 @@ namespace IOL_Kanri
 							productList.Add(array[1]);
 							priceList.Add(Conversions.ToInteger(array[18]));
 						}
-						num++;
 					}
 					streamReader.Close();
 				}
-				Type typeFromHandle = typeof(DataGridView);
 				// DoubleBuffered is not public on DataGridView, so reflection is used to set it
 				// and cut flicker while rows are added.
-				PropertyInfo property = typeFromHandle.GetProperty("DoubleBuffered", BindingFlags.Instance | BindingFlags.NonPublic);
+				PropertyInfo property = typeof(DataGridView).GetProperty("DoubleBuffered", BindingFlags.Instance | BindingFlags.NonPublic);
 				property.SetValue(DataGridView1, true, null);
-				int num2 = 1;
 				DataGridView sourceGrid = My.MyProject.Forms.Form1.DataGridView1;
-				int num3 = sourceGrid.RowCount - 1;
-				for (int i = 0; i <= num3; i++)
+				for (int i = 0; i < sourceGrid.RowCount; i++)
 				{
 					// Only column 8 values of exactly 10 characters (a yyyy/MM/dd date) are used.
 					// Their first 7 characters decide whether the row is for the billed month or
@@ -1128,12 +1123,11 @@ namespace IOL_Kanri
 						{
 							DataGridView1.Rows.Add(DateTime.Parse(Conversions.ToString(sourceGrid.Rows[i].Cells[8].Value)).ToString("M/dd"), sourceGrid.Rows[i].Cells[2].Value, Operators.ConcatenateObject(sourceGrid.Rows[i].Cells[4].Value, " D"), 20600, 1, 20600);
 							DataGridView1.Height += 20;
-							num2++;
 						}
 						else
 						{
-							int num7 = DataGridView1.RowCount - 1;
-							for (int j = 0; j <= num7; j++)
+							int lastRow = DataGridView1.RowCount - 1;
+							for (int j = 0; j <= lastRow; j++)
 							{
 								if (Operators.ConditionalCompareObjectEqual(DateTime.Parse(Conversions.ToString(sourceGrid.Rows[i].Cells[8].Value)).ToString("M/dd"), DataGridView1.Rows[j].Cells[0].Value, false) && Operators.ConditionalCompareObjectEqual(sourceGrid.Rows[i].Cells[2].Value, DataGridView1.Rows[j].Cells[1].Value, false) && Operators.ConditionalCompareObjectEqual(Operators.ConcatenateObject(sourceGrid.Rows[i].Cells[4].Value, " D"), DataGridView1.Rows[j].Cells[2].Value, false))
 								{
@@ -1141,7 +1135,6 @@ namespace IOL_Kanri
 									quantityCell.Value = Operators.AddObject(quantityCell.Value, 1);
 									DataGridViewCell amountCell = DataGridView1.Rows[j].Cells[5];
 									amountCell.Value = Operators.AddObject(amountCell.Value, 20600);
-									num2++;
 									break;
 								}
 								// The end of the inner loop was reached with no match, so a new
@@ -1150,7 +1143,6 @@ namespace IOL_Kanri
 								{
 									DataGridView1.Rows.Add(DateTime.Parse(Conversions.ToString(sourceGrid.Rows[i].Cells[8].Value)).ToString("M/dd"), sourceGrid.Rows[i].Cells[2].Value, Operators.ConcatenateObject(sourceGrid.Rows[i].Cells[4].Value, " D"), 20600, 1, 20600);
 									DataGridView1.Height += 20;
-									num2++;
 								}
 							}
 						}
@@ -1161,8 +1153,7 @@ namespace IOL_Kanri
 						7
 					}, null, null, null), Invoice_DateP, false))
 					{
-						int num11 = productList.Count - 1;
-						for (int k = 0; k <= num11; k++)
+						for (int k = 0; k < productList.Count; k++)
 						{
 							if (Operators.ConditionalCompareObjectEqual(sourceGrid.Rows[i].Cells[2].Value, productList[k], false))
 							{
@@ -1175,11 +1166,9 @@ namespace IOL_Kanri
 				}
 				// Master prices override the default. The amount becomes quantity × price, for
 				// example 3 × 20600 = 61800.
-				int num15 = productList.Count - 1;
-				for (int m = 0; m <= num15; m++)
+				for (int m = 0; m < productList.Count; m++)
 				{
-					int num19 = DataGridView1.RowCount - 1;
-					for (int n = 0; n <= num19; n++)
+					for (int n = 0; n < DataGridView1.RowCount; n++)
 					{
 						if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[n].Cells[1].Value, productList[m], false))
 						{
@@ -1197,9 +1186,8 @@ namespace IOL_Kanri
 					for (text = streamReader2.ReadLine(); Operators.CompareString(text, "", false) != 0; text = streamReader2.ReadLine())
 					{
 						string[] array2 = text.Split(',');
-						string text2 = array2[5];
 						DateTime result;
-						if (DateTime.TryParse(text2, out result))
+						if (DateTime.TryParse(array2[5], out result))
 						{
 							if (array2[3].Contains("ZCV"))
 							{
@@ -1243,19 +1231,18 @@ namespace IOL_Kanri
 				// TextBox1 is reformatted below, because both lines parse it as a bare number.
 				Label4_Click(null, null);
 				// TextBox2 takes the same figure as the previous balance.
-				TextBox2.Text = "当月入金額：\\" + string.Format("{0:#,0}-", (object)Conversions.ToInteger(TextBox1.Text));
-				TextBox1.Text = "前月請求額：\\" + string.Format("{0:#,0}-", (object)Conversions.ToInteger(TextBox1.Text));
+				TextBox2.Text = "当月入金額：\\" + string.Format("{0:#,0}-", Conversions.ToInteger(TextBox1.Text));
+				TextBox1.Text = "前月請求額：\\" + string.Format("{0:#,0}-", Conversions.ToInteger(TextBox1.Text));
 				if (DataGridView1.RowCount > 0)
 				{
-					int num23 = DataGridView1.RowCount - 1;
-					for (int num24 = 0; num24 <= num23; num24++)
+					for (int i = 0; i < DataGridView1.RowCount; i++)
 					{
 						// DeepPink rows are left out of TotalPrint and so out of the page count.
-						if (DataGridView1.Rows[num24].Cells[1].Style.BackColor != Color.DeepPink)
+						if (DataGridView1.Rows[i].Cells[1].Style.BackColor != Color.DeepPink)
 						{
 							TotalPrint++;
-							DataGridView1.Rows[num24].Cells[3].Value = string.Format("{0:#,0}", RuntimeHelpers.GetObjectValue(DataGridView1.Rows[num24].Cells[3].Value));
-							DataGridView1.Rows[num24].Cells[5].Value = string.Format("{0:#,0}", RuntimeHelpers.GetObjectValue(DataGridView1.Rows[num24].Cells[5].Value));
+							DataGridView1.Rows[i].Cells[3].Value = string.Format("{0:#,0}", DataGridView1.Rows[i].Cells[3].Value);
+							DataGridView1.Rows[i].Cells[5].Value = string.Format("{0:#,0}", DataGridView1.Rows[i].Cells[5].Value);
 						}
 					}
 				}
@@ -1269,22 +1256,9 @@ namespace IOL_Kanri
 					intPageCnt = 1;
 				}
 				Label13.Text = Conversions.ToString(intPageCnt1) + " / " + Conversions.ToString(intPageCnt);
-				IEnumerator enumerator = default(IEnumerator);
-				try
+				foreach (string printer in PrinterSettings.InstalledPrinters)
 				{
-					enumerator = PrinterSettings.InstalledPrinters.GetEnumerator();
-					while (enumerator.MoveNext())
-					{
-						string text3 = Conversions.ToString(enumerator.Current);
-						ComboBox6.Items.Add((object)text3);
-					}
-				}
-				finally
-				{
-					if (enumerator is IDisposable)
-					{
-						(enumerator as IDisposable).Dispose();
-					}
+					ComboBox6.Items.Add(printer);
 				}
 				System.Drawing.Printing.PrintDocument printDocument = new System.Drawing.Printing.PrintDocument();
 				if (Operators.CompareString(My.MyProject.Forms.Form1.Label13.Text, "Solnofen Eye Clinic", false) == 0 && Operators.CompareString(Environment.MachineName, "office-pc.example", false) == 0)
@@ -1374,7 +1348,6 @@ namespace IOL_Kanri
 				{
 					StreamReader streamReader = new StreamReader(objFile2, Encoding.GetEncoding("shift_jis"));
 					string text = streamReader.ReadLine();
-					int num = 1;
 					while (Operators.CompareString(text, "", false) != 0)
 					{
 						string[] array = text.Split(',');
@@ -1406,10 +1379,9 @@ namespace IOL_Kanri
 			checked
 			{
 				intPrint = 0;
-				int num = DataGridView1.RowCount - 1;
-				for (int num2 = 0; num2 <= num; num2++)
+				for (int i = 0; i < DataGridView1.RowCount; i++)
 				{
-					DataGridView1[6, num2].Value = null;
+					DataGridView1[6, i].Value = null;
 				}
 				// Removes the grid selection.
 				DataGridView1.CurrentCell = null;
@@ -1425,11 +1397,9 @@ namespace IOL_Kanri
 					{
 						PrintDocument1.Print();
 					}
-					catch (Exception projectError)
+					catch (Exception)
 					{
-						ProjectData.SetProjectError(projectError);
 						MessageBox.Show("印刷がキャンセルされるなど、予期せぬ印刷エラーが発生しました", "印刷エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
-						ProjectData.ClearProjectError();
 						return;
 					}
 				}
@@ -1440,12 +1410,10 @@ namespace IOL_Kanri
 						PrintPreviewDialog1.ShowDialog();
 						PrintPreviewDialog1.Dispose();
 					}
-					catch (Exception projectError2)
+					catch (Exception)
 					{
-						ProjectData.SetProjectError(projectError2);
 						MessageBox.Show("印刷がキャンセルされるなど、予期せぬ印刷エラーが発生しました", "印刷エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 						PrintPreviewDialog1.Dispose();
-						ProjectData.ClearProjectError();
 						return;
 					}
 				}
@@ -1485,7 +1453,7 @@ namespace IOL_Kanri
 				Pen pen = new Pen(Color.Black, 2f);
 				Pen pen2 = new Pen(Color.Black, 1f);
 				Pen pen3 = new Pen(Color.Black, 2f);
-				int num = 25;
+				int rowHeight = 25;
 				// CheckBox1.Enabled being true means the invoice pass, and false means the copy
 				// pass, as set at the end of the invoice pages.
 				if (CheckBox1.Enabled)
@@ -1546,14 +1514,13 @@ namespace IOL_Kanri
 				}
 				else
 				{
-					int num3 = DataGridView1.RowCount - 1;
 					// Finds the first row that has not been printed in this pass. On the copy pass
 					// a row already marked 1 counts as not yet printed.
-					for (int num2 = intEnd; num2 <= num3; num2++)
+					for (int i = intEnd; i < DataGridView1.RowCount; i++)
 					{
-						if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, num2].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, num2].Value, 1, false)))
+						if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
 						{
-							intStart = num2;
+							intStart = i;
 							break;
 						}
 					}
@@ -1577,52 +1544,51 @@ namespace IOL_Kanri
 						intEnd = DataGridView1.RowCount - 1;
 					}
 				}
-				int num6 = 0;
-				int num8 = intEnd;
-				for (int num9 = intStart; num9 <= num8; num9++)
+				int drawn = 0;
+				for (int i = intStart; i <= intEnd; i++)
 				{
 					// Rows already marked for this pass are skipped, so a row cannot print twice
 					// in the same pass.
-					if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, num9].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, num9].Value, 1, false)))
+					if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
 					{
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[0].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 140f, (float)(num6 * num - Offset_V + 305));
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[1].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 225f, (float)(num6 * num - Offset_V + 305));
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[2].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 325f, (float)(num6 * num - Offset_V + 305));
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[3].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 415f, (float)(num6 * num - Offset_V + 305));
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[4].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 520f, (float)(num6 * num - Offset_V + 305));
-						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[num9].Cells[5].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 590f, (float)(num6 * num - Offset_V + 305));
-						num6++;
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[0].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 140f, drawn * rowHeight - Offset_V + 305);
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[1].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 225f, drawn * rowHeight - Offset_V + 305);
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[2].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 325f, drawn * rowHeight - Offset_V + 305);
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[3].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 415f, drawn * rowHeight - Offset_V + 305);
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[4].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 520f, drawn * rowHeight - Offset_V + 305);
+						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 590f, drawn * rowHeight - Offset_V + 305);
+						drawn++;
 						// The first row line is drawn with the heavy pen so that it separates the
 						// header from the body.
-						if (num6 == 1)
+						if (drawn == 1)
 						{
-							e.Graphics.DrawLine(pen3, 115, 275 + num6 * num - Offset_V, 675, 275 + num6 * num - Offset_V);
+							e.Graphics.DrawLine(pen3, 115, 275 + drawn * rowHeight - Offset_V, 675, 275 + drawn * rowHeight - Offset_V);
 						}
 						else
 						{
-							e.Graphics.DrawLine(pen2, 115, 275 + num6 * num - Offset_V, 675, 275 + num6 * num - Offset_V);
+							e.Graphics.DrawLine(pen2, 115, 275 + drawn * rowHeight - Offset_V, 675, 275 + drawn * rowHeight - Offset_V);
 						}
 						intPrint++;
 						// The marks differ by pass. The copy pass then reprints rows marked 1 and
 						// does not reprint rows marked 2.
 						if (CheckBox1.Enabled)
 						{
-							DataGridView1[6, num9].Value = 1;
+							DataGridView1[6, i].Value = 1;
 						}
 						else
 						{
-							DataGridView1[6, num9].Value = 2;
+							DataGridView1[6, i].Value = 2;
 						}
 					}
 				}
 				// The frame height is taken from the row range, not from the rows actually drawn:
 				// rows × 25 + 30 for the header band.
-				e.Graphics.DrawRectangle(pen3, 115, 275 - Offset_V, 560, (intEnd - intStart + 1) * num + 30);
-				e.Graphics.DrawLine(pen2, 205, 275 - Offset_V, 205, 275 + (intEnd - intStart + 1) * num - Offset_V + 30);
-				e.Graphics.DrawLine(pen2, 305, 275 - Offset_V, 305, 275 + (intEnd - intStart + 1) * num - Offset_V + 30);
-				e.Graphics.DrawLine(pen2, 395, 275 - Offset_V, 395, 275 + (intEnd - intStart + 1) * num - Offset_V + 30);
-				e.Graphics.DrawLine(pen2, 495, 275 - Offset_V, 495, 275 + (intEnd - intStart + 1) * num - Offset_V + 30);
-				e.Graphics.DrawLine(pen2, 560, 275 - Offset_V, 560, 275 + (intEnd - intStart + 1) * num - Offset_V + 30);
+				e.Graphics.DrawRectangle(pen3, 115, 275 - Offset_V, 560, (intEnd - intStart + 1) * rowHeight + 30);
+				e.Graphics.DrawLine(pen2, 205, 275 - Offset_V, 205, 275 + (intEnd - intStart + 1) * rowHeight - Offset_V + 30);
+				e.Graphics.DrawLine(pen2, 305, 275 - Offset_V, 305, 275 + (intEnd - intStart + 1) * rowHeight - Offset_V + 30);
+				e.Graphics.DrawLine(pen2, 395, 275 - Offset_V, 395, 275 + (intEnd - intStart + 1) * rowHeight - Offset_V + 30);
+				e.Graphics.DrawLine(pen2, 495, 275 - Offset_V, 495, 275 + (intEnd - intStart + 1) * rowHeight - Offset_V + 30);
+				e.Graphics.DrawLine(pen2, 560, 275 - Offset_V, 560, 275 + (intEnd - intStart + 1) * rowHeight - Offset_V + 30);
 				// intEnd is advanced past the last row printed, so the next page's scan starts
 				// after it.
 				if (intPageCnt1 < intPageCnt)
@@ -1651,9 +1617,9 @@ namespace IOL_Kanri
 					// The job is over: the next one, from the preview too, starts again with the
 					// invoice pass and no row marked.
 					CheckBox1.Enabled = true;
-					for (int num10 = 0; num10 <= DataGridView1.RowCount - 1; num10++)
+					for (int i = 0; i < DataGridView1.RowCount; i++)
 					{
-						DataGridView1[6, num10].Value = null;
+						DataGridView1[6, i].Value = null;
 					}
 					intPageCnt1 = 1;
 					intEnd = 0;
@@ -1668,18 +1634,17 @@ namespace IOL_Kanri
 		/// </summary>
 		private void Label1_Click(object sender, EventArgs e)
 		{
-			DataGridView dataGridView = DataGridView1;
-			if (dataGridView.ReadOnly)
+			if (DataGridView1.ReadOnly)
 			{
-				dataGridView.ReadOnly = false;
-				dataGridView.DefaultCellStyle.SelectionForeColor = Color.FromKnownColor(KnownColor.HighlightText);
-				dataGridView.DefaultCellStyle.SelectionBackColor = Color.FromKnownColor(KnownColor.Highlight);
+				DataGridView1.ReadOnly = false;
+				DataGridView1.DefaultCellStyle.SelectionForeColor = Color.FromKnownColor(KnownColor.HighlightText);
+				DataGridView1.DefaultCellStyle.SelectionBackColor = Color.FromKnownColor(KnownColor.Highlight);
 			}
 			else
 			{
-				dataGridView.ReadOnly = true;
-				dataGridView.DefaultCellStyle.SelectionForeColor = Color.FromKnownColor(KnownColor.ControlText);
-				dataGridView.DefaultCellStyle.SelectionBackColor = Color.FromKnownColor(KnownColor.Window);
+				DataGridView1.ReadOnly = true;
+				DataGridView1.DefaultCellStyle.SelectionForeColor = Color.FromKnownColor(KnownColor.ControlText);
+				DataGridView1.DefaultCellStyle.SelectionBackColor = Color.FromKnownColor(KnownColor.Window);
 			}
 		}
 
@@ -1767,48 +1732,47 @@ namespace IOL_Kanri
 					DataGridView1.CurrentCell = DataGridView1[0, 0];
 				}
 				DataGridView1.ClearSelection();
-				int num = DataGridView1.RowCount - 1;
-				int num2 = num;
-				for (int num3 = 0; num3 <= num2; num3++)
+				int lastRow = DataGridView1.RowCount - 1;
+				int loopEnd = lastRow;
+				for (int i = 0; i <= loopEnd; i++)
 				{
-					// Rows are removed inside the loop. num shrinks as they go, but the loop limit
+					// Rows are removed inside the loop. lastRow shrinks as they go, but the loop limit
 					// was fixed at the start, so this break stops the loop from reading past the
 					// end.
-					if (num3 > num)
+					if (i > lastRow)
 					{
 						break;
 					}
-					if (Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[num3].Cells[3].Value, null, false) && Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[num3].Cells[4].Value, null, false))
+					if (Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[i].Cells[3].Value, null, false) && Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[i].Cells[4].Value, null, false))
 					{
 						// Prices formatted as "20,600" are still multiplied here through VB late
 						// binding. The running total is kept as text in Label4.
-						Label4.Text = Conversions.ToString(Operators.AddObject(Label4.Text, Operators.MultiplyObject(DataGridView1.Rows[num3].Cells[3].Value, DataGridView1.Rows[num3].Cells[4].Value)));
-						if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[5].Value, null, false))
+						Label4.Text = Conversions.ToString(Operators.AddObject(Label4.Text, Operators.MultiplyObject(DataGridView1.Rows[i].Cells[3].Value, DataGridView1.Rows[i].Cells[4].Value)));
+						if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[5].Value, null, false))
 						{
-							DataGridView1.Rows[num3].Cells[5].Value = Operators.MultiplyObject(DataGridView1.Rows[num3].Cells[3].Value, DataGridView1.Rows[num3].Cells[4].Value);
+							DataGridView1.Rows[i].Cells[5].Value = Operators.MultiplyObject(DataGridView1.Rows[i].Cells[3].Value, DataGridView1.Rows[i].Cells[4].Value);
 						}
 					}
-					else if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[0].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[1].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[2].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[3].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[4].Value, null, false))
+					else if (Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[0].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[1].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[2].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[3].Value, null, false) && Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[4].Value, null, false))
 					{
-						DataGridView1.Rows.RemoveAt(num3);
+						DataGridView1.Rows.RemoveAt(i);
 						DataGridView1.Height -= 20;
 						// The index is stepped back so that the row which moved into this position
 						// is checked next.
-						num3--;
-						num--;
+						i--;
+						lastRow--;
 					}
-					else if (!(!Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[0].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[1].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[2].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[3].Value, null, false)) || Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[num3].Cells[4].Value, null, false))
+					else if (!(!Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[0].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[1].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[2].Value, null, false) && !Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[3].Value, null, false)) || Operators.ConditionalCompareObjectEqual(DataGridView1.Rows[i].Cells[4].Value, null, false))
 					{
 						Label4.Text = "データエラー";
-						MessageBox.Show(Conversions.ToString(num3 + 1) + " 行目の入力データに不備があります。確認して下さい。", "不正データ入力", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+						MessageBox.Show(Conversions.ToString(i + 1) + " 行目の入力データに不備があります。確認して下さい。", "不正データ入力", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 						DataGridView1.ReadOnly = false;
 						return;
 					}
 				}
 				if (DataGridView1.RowCount > 0)
 				{
-					int num7 = DataGridView1.RowCount - 1;
-					for (int i = 0; i <= num7; i++)
+					for (int i = 0; i < DataGridView1.RowCount; i++)
 					{
 						if (Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[i].Cells[3].Value, null, false) && !Conversions.ToString(DataGridView1.Rows[i].Cells[3].Value).Contains(","))
 						{
@@ -1816,13 +1780,13 @@ namespace IOL_Kanri
 						}
 						if (Operators.ConditionalCompareObjectNotEqual(DataGridView1.Rows[i].Cells[5].Value, null, false) && !Conversions.ToString(DataGridView1.Rows[i].Cells[5].Value).Contains(","))
 						{
-							DataGridView1.Rows[i].Cells[5].Value = Strings.Format(RuntimeHelpers.GetObjectValue(DataGridView1.Rows[i].Cells[5].Value), "#,#");
+							DataGridView1.Rows[i].Cells[5].Value = Strings.Format(DataGridView1.Rows[i].Cells[5].Value, "#,#");
 						}
 					}
 				}
 				// Label4 holds the bare sum at this point, and here it becomes the display text.
 				// When an error row was found, the early return leaves "データエラー" in Label4 instead.
-				Label4.Text = "御請求金額： \\" + string.Format("{0:#,0}-", (object)Conversions.ToInteger(Label4.Text));
+				Label4.Text = "御請求金額： \\" + string.Format("{0:#,0}-", Conversions.ToInteger(Label4.Text));
 				Label4.ForeColor = Color.Empty;
 				Label4.BackColor = Color.Empty;
 				Button1.Enabled = true;
