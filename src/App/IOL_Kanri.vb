@@ -13,13 +13,13 @@ Public Class CustomComparer1
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
         Dim finalResult As Integer = 0
-        Dim rax As DataGridViewRow = CType(x, DataGridViewRow)
-        Dim ray As DataGridViewRow = CType(y, DataGridViewRow)
+        Dim rowX As DataGridViewRow = CType(x, DataGridViewRow)
+        Dim rowY As DataGridViewRow = CType(y, DataGridViewRow)
         ' Counting down from the last cell makes column 8 the main key and column 2 the
         ' tie-breaker; rows with fewer than nine cells sort by column 2 alone.
-        For x1 As Integer = rax.Cells.Count - 1 To 0 Step -1
-            If x1 = 8 OrElse x1 = 2 Then
-                finalResult = comparer.Compare(rax.Cells(x1).Value, ray.Cells(x1).Value)
+        For col As Integer = rowX.Cells.Count - 1 To 0 Step -1
+            If col = 8 OrElse col = 2 Then
+                finalResult = comparer.Compare(rowX.Cells(col).Value, rowY.Cells(col).Value)
                 If finalResult <> 0 Then
                     Exit For
                 End If
@@ -46,12 +46,12 @@ Public Class CustomComparer2
 
     Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
         Dim finalResult As Integer = 0
-        Dim rax As DataGridViewRow = CType(x, DataGridViewRow)
-        Dim ray As DataGridViewRow = CType(y, DataGridViewRow)
+        Dim rowX As DataGridViewRow = CType(x, DataGridViewRow)
+        Dim rowY As DataGridViewRow = CType(y, DataGridViewRow)
         ' Same downward walk, so column 11 leads and column 2 breaks ties.
-        For x1 As Integer = rax.Cells.Count - 1 To 0 Step -1
-            If x1 = 11 OrElse x1 = 2 Then
-                finalResult = comparer.Compare(rax.Cells(x1).Value, ray.Cells(x1).Value)
+        For col As Integer = rowX.Cells.Count - 1 To 0 Step -1
+            If col = 11 OrElse col = 2 Then
+                finalResult = comparer.Compare(rowX.Cells(col).Value, rowY.Cells(col).Value)
                 If finalResult <> 0 Then
                     Exit For
                 End If

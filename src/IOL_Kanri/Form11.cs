@@ -45,7 +45,7 @@ namespace IOL_Kanri
             this.DataGridView1.Sort(this.DataGridView1.Columns[1], ListSortDirection.Descending);
             this.DataGridView1.Sort(this.DataGridView1.Columns[2], ListSortDirection.Descending);
 
-            for (int i = 0, loopTo = this.DataGridView1.RowCount - 1; i <= loopTo; i++)
+            for (int i = 0; i < this.DataGridView1.RowCount; i++)
             {
                 this.DataGridView1[0, i].Value = i + 1;
                 // Sizes and counts are formatted only after sorting, because the sort compares the
