@@ -1063,7 +1063,7 @@ namespace IOL_Kanri
 				List<int> priceList = new List<int>();
 				FILE_PATH2 = My.MySettingsProperty.Settings.NAS + "\\IOL.imd";
 				FILE_PATH6 = My.MySettingsProperty.Settings.NAS + "\\IOL.mst";
-				string text;
+				string line;
 				// The master file is read only when a NAS path is set and one of the two master
 				// copies exists. Otherwise productList stays empty and the rows keep the default
 				// price.
@@ -1087,15 +1087,15 @@ namespace IOL_Kanri
 					// Reading stops at the first empty line or at end of file, because ReadLine
 					// returns null and the comparison treats null as empty. Field 1 is the product
 					// and field 18 is the price. A line with fewer than 19 fields throws.
-					for (text = streamReader.ReadLine(); Operators.CompareString(text, "", false) != 0; text = streamReader.ReadLine())
+					for (line = streamReader.ReadLine(); Operators.CompareString(line, "", false) != 0; line = streamReader.ReadLine())
 					{
-						string[] array = text.Split(',');
+						string[] fields = line.Split(',');
 						// A product whose field 18 is empty is left out, so priceList stays in step
 						// with productList and its rows keep the default price.
-						if (Operators.CompareString(array[18], null, false) != 0)
+						if (Operators.CompareString(fields[18], null, false) != 0)
 						{
-							productList.Add(array[1]);
-							priceList.Add(Conversions.ToInteger(array[18]));
+							productList.Add(fields[1]);
+							priceList.Add(Conversions.ToInteger(fields[18]));
 						}
 					}
 					streamReader.Close();
@@ -1183,35 +1183,35 @@ namespace IOL_Kanri
 				if (Operators.CompareString(My.MyProject.Forms.Form1.Label13.Text, "Solnofen Eye Clinic", false) == 0 && Operators.CompareString(FILE_PATH7, "", false) != 0 && File.Exists(FILE_PATH7))
 				{
 					StreamReader streamReader2 = new StreamReader(FILE_PATH7, Encoding.GetEncoding("shift_jis"));
-					for (text = streamReader2.ReadLine(); Operators.CompareString(text, "", false) != 0; text = streamReader2.ReadLine())
+					for (line = streamReader2.ReadLine(); Operators.CompareString(line, "", false) != 0; line = streamReader2.ReadLine())
 					{
-						string[] array2 = text.Split(',');
+						string[] fields = line.Split(',');
 						DateTime result;
-						if (DateTime.TryParse(array2[5], out result))
+						if (DateTime.TryParse(fields[5], out result))
 						{
-							if (array2[3].Contains("ZCV"))
+							if (fields[3].Contains("ZCV"))
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", 30300, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", 30300, 1);
 							}
-							else if (array2[3].Contains("ZCW"))
+							else if (fields[3].Contains("ZCW"))
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", 30300, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", 30300, 1);
 							}
-							else if (Operators.CompareString(array2[3], "ZA9003", false) == 0)
+							else if (Operators.CompareString(fields[3], "ZA9003", false) == 0)
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", 20000, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", 20000, 1);
 							}
-							else if (Operators.CompareString(array2[3], "VA-60BB", false) == 0)
+							else if (Operators.CompareString(fields[3], "VA-60BB", false) == 0)
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", 26000, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", 26000, 1);
 							}
-							else if (Operators.CompareString(array2[3], "YA-60BBR", false) == 0)
+							else if (Operators.CompareString(fields[3], "YA-60BBR", false) == 0)
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", 25000, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", 25000, 1);
 							}
 							else
 							{
-								DataGridView1.Rows.Add(result.ToString("M/dd"), array2[3], array2[4] + " D", null, 1);
+								DataGridView1.Rows.Add(result.ToString("M/dd"), fields[3], fields[4] + " D", null, 1);
 							}
 							DataGridView1.Height += 20;
 						}
@@ -1219,7 +1219,7 @@ namespace IOL_Kanri
 						{
 							// A line with an unparsable date becomes a row with no date, which
 							// later counts as a blank row that can be deleted.
-							DataGridView1.Rows.Add(null, array2[3], array2[4], null, 1);
+							DataGridView1.Rows.Add(null, fields[3], fields[4], null, 1);
 							DataGridView1.Height += 20;
 						}
 					}
@@ -1347,22 +1347,22 @@ namespace IOL_Kanri
 				if (Operators.CompareString(objFile2, "", false) != 0 && File.Exists(objFile2))
 				{
 					StreamReader streamReader = new StreamReader(objFile2, Encoding.GetEncoding("shift_jis"));
-					string text = streamReader.ReadLine();
-					while (Operators.CompareString(text, "", false) != 0)
+					string line = streamReader.ReadLine();
+					while (Operators.CompareString(line, "", false) != 0)
 					{
-						string[] array = text.Split(',');
+						string[] fields = line.Split(',');
 						// Label9 may hold the "set up first" text, in which case the search will
 						// not match a real line.
-						if (Information.UBound(array, 1) == 5 && array[0].IndexOf(Label9.Text) > -1)
+						if (Information.UBound(fields, 1) == 5 && fields[0].IndexOf(Label9.Text) > -1)
 						{
-							Label9.Text = array[0];
-							Label10.Text = array[1];
-							Label3.Text = "御発注元：" + My.MySettingsProperty.Settings.Corp_Name + " 様　　御担当者：" + My.MySettingsProperty.Settings.PIC_Name + " 様　　発注先：" + array[4];
-							Label11.Text = "TEL " + array[2] + "　FAX " + array[3];
+							Label9.Text = fields[0];
+							Label10.Text = fields[1];
+							Label3.Text = "御発注元：" + My.MySettingsProperty.Settings.Corp_Name + " 様　　御担当者：" + My.MySettingsProperty.Settings.PIC_Name + " 様　　発注先：" + fields[4];
+							Label11.Text = "TEL " + fields[2] + "　FAX " + fields[3];
 							streamReader.Close();
 							return;
 						}
-						text = streamReader.ReadLine();
+						line = streamReader.ReadLine();
 					}
 					streamReader.Close();
 				}
