@@ -165,6 +165,8 @@ namespace IOL_Kanri
 
 		private int Mode2;
 
+		private bool CopyPass;
+
 		internal virtual Label Label13
 		{
 			[MethodImpl(MethodImplOptions.Synchronized)]
@@ -1443,7 +1445,7 @@ namespace IOL_Kanri
 		/// Draws one printed page. Paging state lives in fields: intPageCnt1 is the current page
 		/// (1-based), intStart/intEnd the row range, and column 6 of each row marks it printed (1
 		/// on the invoice, 2 on the copy). When CheckBox1 is checked, the invoice pages are
-		/// followed by a second pass with CheckBox1 disabled, and that pass prints the copy.
+		/// followed by a second pass, CopyPass, which prints the copy with CheckBox1 disabled.
 		/// </summary>
 		private void PrintDocument1_PrintPage(object sender, PrintPageEventArgs e)
 		{
@@ -1453,9 +1455,9 @@ namespace IOL_Kanri
 				Pen pen2 = new Pen(Color.Black, 1f);
 				Pen pen3 = new Pen(Color.Black, 2f);
 				int rowHeight = 25;
-				// CheckBox1.Enabled being true means the invoice pass, and false means the copy
-				// pass, as set at the end of the invoice pages.
-				if (CheckBox1.Enabled)
+				// CopyPass is set at the end of the invoice pages. CheckBox1.Enabled can't tell
+				// the passes: Mono's modal preview disables the form, and so the check box.
+				if (!CopyPass)
 				{
 					e.Graphics.DrawString(Label1.Text, new Font("メイリオ", 22f), Brushes.Black, 360f, 35f);
 					e.Graphics.DrawLine(pen, 360, 70, 460, 70);
@@ -1517,7 +1519,7 @@ namespace IOL_Kanri
 					// a row already marked 1 counts as not yet printed.
 					for (int i = intEnd; i < DataGridView1.RowCount; i++)
 					{
-						if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
+						if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (CopyPass && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
 						{
 							intStart = i;
 							break;
@@ -1548,7 +1550,7 @@ namespace IOL_Kanri
 				{
 					// Rows already marked for this pass are skipped, so a row cannot print twice
 					// in the same pass.
-					if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (!CheckBox1.Enabled && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
+					if (Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, null, false) || (CopyPass && Operators.ConditionalCompareObjectEqual(DataGridView1[6, i].Value, 1, false)))
 					{
 						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[0].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 140f, drawn * rowHeight - Offset_V + 305);
 						e.Graphics.DrawString(Conversions.ToString(DataGridView1.Rows[i].Cells[1].Value), new Font("ＭＳ Ｐ明朝", 12f), Brushes.Black, 225f, drawn * rowHeight - Offset_V + 305);
@@ -1570,7 +1572,7 @@ namespace IOL_Kanri
 						intPrint++;
 						// The marks differ by pass. The copy pass then reprints rows marked 1 and
 						// does not reprint rows marked 2.
-						if (CheckBox1.Enabled)
+						if (!CopyPass)
 						{
 							DataGridView1[6, i].Value = 1;
 						}
@@ -1596,16 +1598,17 @@ namespace IOL_Kanri
 					intEnd++;
 					e.HasMorePages = true;
 				}
-				else if (intPageCnt1 == intPageCnt && CheckBox1.Checked && CheckBox1.Enabled)
+				else if (intPageCnt1 == intPageCnt && CheckBox1.Checked && !CopyPass)
 				{
 					CheckBox1.Enabled = false;
+					CopyPass = true;
 					intPageCnt1 = 0;
 					intEnd = -1;
 					intPageCnt1++;
 					intEnd++;
 					e.HasMorePages = true;
 				}
-				else if (intPageCnt1 < intPageCnt && !CheckBox1.Enabled)
+				else if (intPageCnt1 < intPageCnt && CopyPass)
 				{
 					intPageCnt1++;
 					intEnd++;
@@ -1616,6 +1619,7 @@ namespace IOL_Kanri
 					// The job is over: the next one, from the preview too, starts again with the
 					// invoice pass and no row marked.
 					CheckBox1.Enabled = true;
+					CopyPass = false;
 					for (int i = 0; i < DataGridView1.RowCount; i++)
 					{
 						DataGridView1[6, i].Value = null;

@@ -39,6 +39,15 @@ namespace IOL_Kanri.Tests
             return form.DataGridView1.Rows.Cast<DataGridViewRow>().Select(r => r.Cells.Cast<DataGridViewCell>().Take(6).Select(c => c.Value).ToArray()).ToArray();
         }
 
+        // Draws the next page of the job and tells whether another follows.
+        private static bool PrintPage(Form8 form, Graphics graphics)
+        {
+            var bounds = new Rectangle(0, 0, 827, 1169);
+            var e = new PrintPageEventArgs(graphics, bounds, bounds, new PageSettings());
+            TempNas.Call(form, "PrintDocument1_PrintPage", form.PrintDocument1, e);
+            return e.HasMorePages;
+        }
+
         [Fact]
         public void Load_MergesTheBilledMonth_AndPricesItFromTheMaster()
         {
@@ -117,13 +126,7 @@ namespace IOL_Kanri.Tests
                 Form8 form = Open(nas);
                 Assert.Equal("1 / 3", form.Label13.Text);
                 Assert.True(form.CheckBox1.Checked);
-                var bounds = new Rectangle(0, 0, 827, 1169);
-                Func<bool> printPage = () =>
-                {
-                    var e = new PrintPageEventArgs(graphics, bounds, bounds, new PageSettings());
-                    TempNas.Call(form, "PrintDocument1_PrintPage", form.PrintDocument1, e);
-                    return e.HasMorePages;
-                };
+                Func<bool> printPage = () => PrintPage(form, graphics);
                 DataGridView grid = form.DataGridView1;
                 Assert.True(printPage());
                 Assert.Equal(1, grid[6, 31].Value);
@@ -146,6 +149,26 @@ namespace IOL_Kanri.Tests
                 Assert.True(printPage());
                 Assert.Equal(1, grid[6, 0].Value); // drawn on the invoice
                 Assert.False(printPage()); // the copy
+                form.Close();
+            }
+        }
+
+        [Fact]
+        public void PrintPage_OnAFormDisabledByTheModalPreview_DrawsTheInvoiceThenTheCopy()
+        {
+            using (var nas = new TempNas(new[] { Used("XY1", "+21.0", Billed, 5) }))
+            using (var bitmap = new Bitmap(827, 1169))
+            using (Graphics graphics = Graphics.FromImage(bitmap))
+            {
+                Form8 form = Open(nas, Master("XY1", 20000));
+                // Mono's modal preview disables the forms behind it, so their controls read as disabled.
+                form.Enabled = false;
+                Assert.True(PrintPage(form, graphics)); // the invoice hands on to the copy
+                Assert.Equal(1, form.DataGridView1[6, 0].Value);
+                Assert.Equal(true, TempNas.Field(form, "CopyPass"));
+                Assert.False(PrintPage(form, graphics)); // the copy ends the job
+                Assert.Equal(false, TempNas.Field(form, "CopyPass"));
+                form.Enabled = true;
                 form.Close();
             }
         }
